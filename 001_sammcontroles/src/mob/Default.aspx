@@ -1,0 +1,2 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="samm_mobile.FormularioMobile" %>
+Sitio mobile
